@@ -2,6 +2,7 @@ namespace sevLockDemoC
 {
 	using System;
 	using sevSoft;
+	using sevLockDemo;
 	using System.Drawing;
 	using System.ComponentModel;
 	using System.Windows.Forms;

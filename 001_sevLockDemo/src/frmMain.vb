@@ -36,8 +36,6 @@ Public Class frmMain
             End If
 
             If intErr = sevSoft.sevLock.sevLockErrCode.ErrDateManipulation Then
-                lblStatus_6.Text = "Achtung! Systemdatum wurde zurückgesetzt!"
-                lblStatus_6.ForeColor = Color.Red
                 ' Marks the trial as expired, so ShowRegStatus reports it as expired unless it is
                 ' registered.
                 .Expired = True
@@ -45,6 +43,12 @@ Public Class frmMain
 
             ' Prüfen, ob die Software registriert ist.
             ShowRegStatus()
+
+            ' The warning takes the place of the expiry text that ShowRegStatus has just written.
+            If intErr = sevSoft.sevLock.sevLockErrCode.ErrDateManipulation Then
+                lblStatus_6.Text = "Achtung! Systemdatum wurde zurückgesetzt!"
+                lblStatus_6.ForeColor = Color.Red
+            End If
         End With
     End Sub
 

@@ -545,13 +545,18 @@ namespace sevLockDemoC
             // extend it.
             if (ltState == sevLock.sevLockErrCode.ltDateIsOld)
             {
-                this.lblStatus_6.Text = "Achtung! Systemdatum wurde zurückgesetzt!";
-                this.lblStatus_6.ForeColor = Color.Red;
                 this.oLock.Expired = true;
             }
 
             //Registrierungsstatus lesen
             this.ShowRegStatus();
+
+            // The warning takes the place of the expiry text that ShowRegStatus has just written.
+            if (ltState == sevLock.sevLockErrCode.ltDateIsOld)
+            {
+                this.lblStatus_6.Text = "Achtung! Systemdatum wurde zurückgesetzt!";
+                this.lblStatus_6.ForeColor = Color.Red;
+            }
 
 
         }

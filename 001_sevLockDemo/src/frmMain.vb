@@ -123,9 +123,9 @@ Public Class frmMain
 
         strKey = String.Empty
         ' Cuts the last two folders off the startup path, so C:\Demo\bin\Debug becomes C:\Demo.
-        ' The path needs at least two backslashes, or LastIndexOf returns -1 and Substring throws.
-        InitialDirectory = InitialDirectory.Substring(0, InitialDirectory.LastIndexOf("\"))
-        InitialDirectory = InitialDirectory.Substring(0, InitialDirectory.LastIndexOf("\"))
+        ' The platform's directory separator is used, so /Demo/bin/Debug becomes /Demo as well.
+        InitialDirectory = InitialDirectory.Substring(0, InitialDirectory.LastIndexOf(IO.Path.DirectorySeparatorChar))
+        InitialDirectory = InitialDirectory.Substring(0, InitialDirectory.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         dlgFile = New OpenFileDialog
         With dlgFile

@@ -602,8 +602,8 @@ namespace sevLockDemoC
 
 			// Goes up two folders from the startup path, e.g. C:\Demo\bin\Release becomes C:\Demo,
 			// to use it as the dialog's start folder.
-			sPath = sPath.Substring(0, sPath.LastIndexOf("\\"));
-			sPath = sPath.Substring(0, sPath.LastIndexOf("\\"));
+			sPath = sPath.Substring(0, sPath.LastIndexOf(System.IO.Path.DirectorySeparatorChar));
+			sPath = sPath.Substring(0, sPath.LastIndexOf(System.IO.Path.DirectorySeparatorChar));
 
 			OpenFileDialog dlg = new OpenFileDialog();
 			dlg.Filter = "KeyFile (*.key)|*.key";

@@ -638,7 +638,7 @@ namespace sevLockDemoC
 				else
 				{
 					System.Windows.Forms.MessageBox.Show("Fehler beim Einlesen des KeyFiles!\n\nFehlercode: " + 
-														 this.oLock.ErrCode + " - " + this.oLock.ErrCode.ToString());
+														 (int)this.oLock.ErrCode + " - " + this.oLock.ErrCode.ToString());
 				}
 			}
 		}

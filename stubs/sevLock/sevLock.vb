@@ -227,7 +227,8 @@ Public Class sevLock
     End Function
 
     Private Shared Function ReadDate(ByVal record As Dictionary(Of String, String), ByVal name As String, ByVal fallback As Date) As Date
-        If Not record.ContainsKey(name) Then Return fallback
-        Return Date.Parse(record(name), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.RoundtripKind)
+        Dim value = Field(record, name, Nothing)
+        If value Is Nothing Then Return fallback
+        Return Date.Parse(value, Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.RoundtripKind)
     End Function
 End Class

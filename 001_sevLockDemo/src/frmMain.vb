@@ -29,7 +29,7 @@ Public Class frmMain
             lblStatus_3.Text = .DaysUsed.ToString
             ' LastRunDate is left blank when it formats to "010101". For example, 01.01.2001 gives
             ' "010101", and so does 1 January of any year ending in 01.
-            If .LastRunDate.ToString("ddMMyy") <> "010101" Then
+            If .LastRunDate.ToString("ddMMyy", Globalization.CultureInfo.InvariantCulture) <> "010101" Then
                 lblStatus_4.Text = oLock.LastRunDate
             Else
                 lblStatus_4.Text = ""

@@ -63,6 +63,19 @@ Public Class frmMainTests
     End Sub
 
     <Fact>
+    Public Sub FirstStartUnderACalendarWithoutTheYearOne()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-SA")
+        Try
+            Using form = Start()
+                Assert.Equal("", form.lblStatus_4.Text)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClockSetBackLocksTheTrial()
         Start().Close()
         Dim record = IO.Path.Combine(Folder, "sevLock", "sevLockDemo.txt")

@@ -533,7 +533,7 @@ namespace sevLockDemoC
             this.lblStatus_3.Text = this.oLock.DaysUsed.ToString();
             // A last-run date whose day, month and two-digit year all read 01 (for example
             // 01.01.2001) is shown as a blank field rather than a date.
-            if (this.oLock.LastRunDate.ToString("ddMMyy") != "010101")
+            if (this.oLock.LastRunDate.ToString("ddMMyy", System.Globalization.CultureInfo.InvariantCulture) != "010101")
             {
                 this.lblStatus_4.Text = this.oLock.LastRunDate.ToShortDateString();
             }

@@ -82,6 +82,24 @@ namespace sevLockDemoC.Tests
 		}
 
 		[Fact]
+		public void FirstStartUnderACalendarWithoutTheYearOne()
+		{
+			System.Globalization.CultureInfo culture = System.Threading.Thread.CurrentThread.CurrentCulture;
+			System.Threading.Thread.CurrentThread.CurrentCulture = new System.Globalization.CultureInfo("ar-SA");
+			try
+			{
+				using (frmMain form = Start())
+				{
+					Assert.Equal("", form.lblStatus_4.Text);
+				}
+			}
+			finally
+			{
+				System.Threading.Thread.CurrentThread.CurrentCulture = culture;
+			}
+		}
+
+		[Fact]
 		public void ClockSetBackLocksTheTrial()
 		{
 			Start().Close();

@@ -152,7 +152,7 @@ Public Class frmMain
                            "Key: " + vbTab + .UserData(sevSoft.sevLock.sevLockUserData.RegisterKey), MsgBoxStyle.Information)
                 Else
                     ' Shows the error code both as a number and as its enum name.
-                    MsgBox("Fehler beim Einlesen des KeyFiles!" + vbCrLf + "Fehlercode: " + CType(.ErrCode, Integer).ToString + " - " + CType(.ErrCode, sevSoft.sevLock.sevLockErrCode).ToString(), MsgBoxStyle.Critical)
+                    MsgBox("Fehler beim Einlesen des KeyFiles!" + vbCrLf + "Fehlercode: " + CType(.ErrCode, Integer).ToString + " - " + .ErrCode.ToString(), MsgBoxStyle.Critical)
                     ' ==> im Fehlercode finden Sie relevante Informationen über den aufgetretenen Fehler!
                 End If
             End With

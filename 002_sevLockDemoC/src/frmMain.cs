@@ -523,7 +523,7 @@ namespace sevLockDemoC
 
             // The error code is read once, after AppId is set, and checked further down for a
             // system-date rollback.
-            sevLock.sevLockErrCode ltState = this.oLock.ErrCode;
+            sevLock.sevLockErrCode errCode = this.oLock.ErrCode;
 
             this.lblStatus_0.Text = this.oLock.AppId;
 
@@ -543,7 +543,7 @@ namespace sevLockDemoC
             }
             // When the clock has been set back, the trial is marked expired so the rollback cannot
             // extend it.
-            if (ltState == sevLock.sevLockErrCode.ltDateIsOld)
+            if (errCode == sevLock.sevLockErrCode.ltDateIsOld)
             {
                 this.oLock.Expired = true;
             }
@@ -552,7 +552,7 @@ namespace sevLockDemoC
             this.ShowRegStatus();
 
             // The warning takes the place of the expiry text that ShowRegStatus has just written.
-            if (ltState == sevLock.sevLockErrCode.ltDateIsOld)
+            if (errCode == sevLock.sevLockErrCode.ltDateIsOld)
             {
                 this.lblStatus_6.Text = "Achtung! Systemdatum wurde zurückgesetzt!";
                 this.lblStatus_6.ForeColor = Color.Red;
@@ -631,7 +631,7 @@ namespace sevLockDemoC
 															"\nAdresse:\t" + this.oLock.get_UserData(sevLock.sevLockUserData.ltUserCompany) +
 															"\nPLZ Ort:\t" + this.oLock.get_UserData(sevLock.sevLockUserData.ltUserAdr1) + 
 															" " + this.oLock.get_UserData(sevLock.sevLockUserData.ltUserAdr2) +
-															"\n\nKey: \t" + this.oLock.get_UserData(sevLock.sevLockUserData.ltUserKey) + "";
+															"\n\nKey: \t" + this.oLock.get_UserData(sevLock.sevLockUserData.ltUserKey);
 
 					System.Windows.Forms.MessageBox.Show(sData);
 				}
